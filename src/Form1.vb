@@ -499,6 +499,7 @@ Friend Class Form1
 
         PC_Zenlarix_yas()
         PC_Zenlarix_Tongguan() '启动通关处理。
+        qdsdkaI()
 
     End Sub
 
@@ -514,8 +515,11 @@ Friend Class Form1
                 Button9LClick(qidongwjM)
             Case ".yaz"
                 '解密文件处理
-                Button10LClick(qidongwjM)
-                MsgBox("增值服务")
+                If y权限bL = True And m权限bL = True Then
+                    Button10LClick(qidongwjM)
+                Else
+                    MsgBox("增值服务")
+                End If
         End Select
         End
 lxxekkey:
