@@ -86,6 +86,15 @@ Module Module1
         Return mimasavE
     End Function
 
+    Friend Function denglumimaYZ(ByVal mima As String) As Boolean '登录密码验证，正确时记入 DenglumimA
+        If mima <> "" And mima = mimasavE("") Then
+            DenglumimA = mima
+            Return True
+        End If
+        MsgBox("登录密码不正确!")
+        Return False
+    End Function
+
     Friend Function ThyascishuTK() As Integer
         Dim delkyB As RegistryKey
         Dim Appbitkey As RegistryKey

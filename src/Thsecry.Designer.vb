@@ -109,7 +109,7 @@ Partial Class Thsecry
         Me.TextBox2.Name = "TextBox2"
         Me.TextBox2.Size = New System.Drawing.Size(123, 21)
         Me.TextBox2.TabIndex = 7
-        Me.TextBox2.Text = "旧密码"
+        Me.TextBox2.Text = "原密码"
         Me.TextBox2.Visible = False
         '
         'TextBox3

@@ -96,6 +96,7 @@ Public Class Thsecry
             ' Each file failure shows its own message and the walk continues, so the success
             ' message appears even when some files were skipped.
             Thsecry_lot(MyDirName)
+            lujingAdd(MyDirName)
 
             Me.Cursor = Cursors.Arrow
             MessageBox.Show("加密文件夹成功！", "信息提示", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -116,6 +117,7 @@ Public Class Thsecry
             End If
         Next
         ComboBox1.Items.Add(lujinga)
+        ComboBox1.Enabled = True
     End Sub
 
     Private Sub lujingsave()
@@ -225,7 +227,9 @@ Public Class Thsecry
     End Sub
 
     Private Sub Thsecry_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-
+        For Each lujing As String In Split(lujingmC(""), "!")
+            If lujing <> "" Then lujingAdd(lujing)
+        Next
     End Sub
     Private Sub ComboBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.TextChanged
         ' Blank combo text is ignored, so clearing the combo box after decryption leaves TextBox1
