@@ -17,7 +17,7 @@ Partial Friend Class arjForm1 '子窗体
 
     Private myyastoU As Yastou
     Private myyasmima As Yastou
-    Private saveyasfilE As String               '要保存的大文件名及路径
+    Protected saveyasfilE As String             '要保存的大文件名及路径
 
     'Arj压缩 选择序列上的文件
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
