@@ -45,7 +45,7 @@ Partial Friend Class arjForm1 '子窗体
             ListView1.Items.Clear()
             Dim dir As String
             For Each dir In Directory.GetDirectories(mypath)
-                Dim strArr() As String = dir.Split("\")
+                Dim strArr() As String = dir.Split(Path.DirectorySeparatorChar)
                 Dim FilesName As String = strArr(strArr.Length - 1)
                 ListView1.Items.Add(FilesName).SubItems.Add("文件夹")
             Next
@@ -57,7 +57,7 @@ Partial Friend Class arjForm1 '子窗体
             Next
 
             yaspatH = mypath
-            Dim strArrY() As String = yaspatH.Split("\")
+            Dim strArrY() As String = yaspatH.Split(Path.DirectorySeparatorChar)
             TextBox4.Text = strArrY(strArrY.Length - 1) + "_y"
         Catch ex As Exception
         End Try
@@ -123,7 +123,7 @@ Partial Friend Class arjForm1 '子窗体
             ListView1.Items.Clear()
             Dim dir As String
             For Each dir In Directory.GetDirectories(mypathU)
-                Dim strArr() As String = dir.Split("\")
+                Dim strArr() As String = dir.Split(Path.DirectorySeparatorChar)
                 Dim FilesName As String = strArr(strArr.Length - 1)
                 ListView1.Items.Add(FilesName).SubItems.Add("文件夹")
             Next
@@ -137,7 +137,7 @@ Partial Friend Class arjForm1 '子窗体
             yaspatH = mypathU
 
             ListView2.Items.Clear()
-            Dim strArrY() As String = yaspatH.Split("\")
+            Dim strArrY() As String = yaspatH.Split(Path.DirectorySeparatorChar)
             TextBox4.Text = strArrY(strArrY.Length - 1) + "_y"
 
         Catch ex As Exception
@@ -153,7 +153,7 @@ Partial Friend Class arjForm1 '子窗体
             ListView1.Items.Clear()
             Dim dir As String
             For Each dir In Directory.GetDirectories(mypathD)
-                Dim strArr() As String = dir.Split("\")
+                Dim strArr() As String = dir.Split(Path.DirectorySeparatorChar)
                 Dim FilesName As String = strArr(strArr.Length - 1)
                 ListView1.Items.Add(FilesName).SubItems.Add("文件夹")
             Next
@@ -166,7 +166,7 @@ Partial Friend Class arjForm1 '子窗体
 
             yaspatH = mypathD
             ListView2.Items.Clear()
-            Dim strArrY() As String = yaspatH.Split("\")
+            Dim strArrY() As String = yaspatH.Split(Path.DirectorySeparatorChar)
             TextBox4.Text = strArrY(strArrY.Length - 1) + "_y"
         Catch ex As Exception
         End Try
@@ -204,7 +204,7 @@ Partial Friend Class arjForm1 '子窗体
             saveyasfilE = yaspatH + "\lsyaswenjm.yas"
         End If
 
-        Dim strArr() As String = yaspatH.Split("\")
+        Dim strArr() As String = yaspatH.Split(Path.DirectorySeparatorChar)
         soujishU = strArr.Length
         ReDim xxxxx(0)
         ReDim yasfilE(0)
@@ -266,7 +266,7 @@ Partial Friend Class arjForm1 '子窗体
         For Each fileinfosource_loopVariable As System.IO.FileInfo In yasfileinfosource
             Dim fileinfosource As System.IO.FileInfo = fileinfosource_loopVariable
             '设置相对路径及文件名
-            Dim strArr() As String = fileinfosource.FullName.Split("\")
+            Dim strArr() As String = fileinfosource.FullName.Split(Path.DirectorySeparatorChar)
             Dim xiaogeshu As Integer = strArr.Length        '数组中的字符串个数
 
             yasfjpatH = "\"
@@ -442,7 +442,7 @@ Partial Friend Class arjForm1 '子窗体
             ListView1.Items.Clear()
             Dim dir As String
             For Each dir In Directory.GetDirectories(mypath)
-                Dim strArr() As String = dir.Split("\")
+                Dim strArr() As String = dir.Split(Path.DirectorySeparatorChar)
                 Dim FilesName As String = strArr(strArr.Length - 1)
                 ListView1.Items.Add(FilesName).SubItems.Add("文件夹")
             Next
@@ -455,7 +455,7 @@ Partial Friend Class arjForm1 '子窗体
 
             yaspatH = mypath
             ListView2.Items.Clear()
-            Dim strArrY() As String = yaspatH.Split("\")
+            Dim strArrY() As String = yaspatH.Split(Path.DirectorySeparatorChar)
             TextBox4.Text = strArrY(strArrY.Length - 1) + "_y"
 
         Catch ex As Exception
@@ -492,7 +492,7 @@ Partial Friend Class arjForm1 '子窗体
             ListView1.Items.Clear()
             Dim dir As String
             For Each dir In Directory.GetDirectories(mypath)
-                Dim strArr() As String = dir.Split("\")
+                Dim strArr() As String = dir.Split(Path.DirectorySeparatorChar)
                 Dim FilesName As String = strArr(strArr.Length - 1)
                 ListView1.Items.Add(FilesName).SubItems.Add("文件夹")
             Next
@@ -504,7 +504,7 @@ Partial Friend Class arjForm1 '子窗体
             Next
 
             yaspatH = mypath
-            Dim strArrY() As String = yaspatH.Split("\")
+            Dim strArrY() As String = yaspatH.Split(Path.DirectorySeparatorChar)
             TextBox4.Text = strArrY(strArrY.Length - 1) + "_y"
         Catch ex As Exception
         End Try
