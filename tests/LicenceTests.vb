@@ -1,0 +1,55 @@
+Public Class LicenceTests
+    Private Shared Sub ClearRights()
+        BRIMENEX.TouyquanxbL = False
+        BRIMENEX.DaohquanxbL = False
+        BRIMENEX.TongguanbL = False
+        BRIMENEX.y权限bL = False
+        BRIMENEX.m权限bL = False
+    End Sub
+
+    <Fact>
+    Public Sub Without_a_key_file_the_start_grants_no_rights()
+        ClearRights()
+        Assert.False(File.Exists(Path.Combine(Windows.Forms.Application.StartupPath, "数字证书", "THszzsyas88.torvotia")))
+        BRIMENEX.PC_Zenlarix_Tongguan()
+        Assert.False(BRIMENEX.TouyquanxbL Or BRIMENEX.DaohquanxbL Or BRIMENEX.TongguanbL Or BRIMENEX.y权限bL Or BRIMENEX.m权限bL)
+        Assert.Equal(0, BRIMENEX.cuolNY)
+    End Sub
+
+    <Fact>
+    Public Sub Import_checks_the_size_then_refuses_a_file_that_is_no_key()
+        Dim folder = NewFolder()
+        Dim otherSize = Path.Combine(folder, "other.exe")
+        Dim noKey = Path.Combine(folder, "nokey.exe")
+        File.WriteAllBytes(otherSize, New Byte(1000) {})
+        File.WriteAllBytes(noKey, New Byte(84735) {})
+        ClearRights()
+        Run(Sub()
+                Dim import = New BRIMENEX.torvotiaForm3()
+                import.Show()
+                Answers.Enqueue(otherSize)
+                import.Button1.PerformClick()
+                Assert.Equal(0, BRIMENEX.cuolNY)
+                Assert.False(import.Label2.Visible)
+                Answers.Enqueue(noKey)
+                import.Button1.PerformClick()
+                Assert.Equal(1, BRIMENEX.cuolNY)
+                Assert.True(import.Label2.Visible)
+                Assert.False(import.Label3.Visible)
+                Assert.Equal("未通过,请另选", import.Button2.Text)
+            End Sub)
+        Assert.False(BRIMENEX.y权限bL Or BRIMENEX.m权限bL)
+    End Sub
+
+    <Fact>
+    Public Sub Purchase_screen_shows_the_machine_code()
+        Run(Sub()
+                BRIMENEX.JiQiMa = "T35BCDEFGY5678"
+                Dim purchase = New BRIMENEX.torvotiaForm1()
+                purchase.Show()
+                Assert.Equal("T35BCDEFGY5678", purchase.TextBox1.Text)
+                Assert.True(purchase.TextBox1.ReadOnly)
+            End Sub)
+        BRIMENEX.JiQiMa = Nothing
+    End Sub
+End Class

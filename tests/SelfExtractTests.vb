@@ -1,0 +1,31 @@
+Public Class SelfExtractTests
+    <Fact>
+    Public Sub Package_made_by_zjysForm1_extracts_itself_when_started()
+        Dim folder = CompressTests.SampleFolder()
+        Dim expected = Tree(folder)
+        Dim exe As String = Nothing
+        Run(Sub()
+                Dim form = BRIMENEX.My.MyProject.Forms.zjysForm1
+                Assert.Equal("自解压缩", form.Button9.Text)
+                exe = Path.ChangeExtension(CompressTests.Compress(form, folder), ".exe")
+                Assert.Matches("^自解压缩文件 .*root_y.exe 顺利完成！$", Messages.Last())
+            End Sub)
+        Assert.False(File.Exists(Path.ChangeExtension(exe, ".yas")))
+        Dim program = File.ReadAllBytes(StartTests.Program)
+        Dim package = File.ReadAllBytes(exe)
+        Assert.Equal(program, package.Take(program.Length))
+        Assert.Equal(package.Length - program.Length - 4, BitConverter.ToInt32(package, package.Length - 4))
+        Dim target = Path.Combine(folder, Path.GetFileNameWithoutExtension(exe))
+        Using started = StartTests.Start(exe)
+            Assert.True(StartTests.Until(Function() SameTree(expected, target), 60))
+            started.Kill()
+        End Using
+        AssertSameTree(expected, target)
+    End Sub
+
+    <Fact>
+    Public Sub Program_with_nothing_appended_is_no_package()
+        Assert.Equal("", BRIMENEX.zjysForm1.zjysbaoqU(StartTests.Program))
+        Assert.False(File.Exists(Path.ChangeExtension(StartTests.Program, ".yas")))
+    End Sub
+End Class
