@@ -17,8 +17,9 @@ Public Class SelfExtractTests
         Assert.Equal(package.Length - program.Length - 4, BitConverter.ToInt32(package, package.Length - 4))
         Dim target = Path.Combine(folder, Path.GetFileNameWithoutExtension(exe))
         Using started = StartTests.Start(exe)
-            Assert.True(StartTests.Until(Function() SameTree(expected, target), 60))
+            Dim extracted = StartTests.Until(Function() SameTree(expected, target), 60)
             started.Kill()
+            Assert.True(extracted)
         End Using
         AssertSameTree(expected, target)
     End Sub

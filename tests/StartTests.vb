@@ -48,8 +48,9 @@ Public Class StartTests
         Run(Sub() yas = CompressTests.Compress(BRIMENEX.My.MyProject.Forms.arjForm1, folder))
         Dim target = Path.Combine(folder, Path.GetFileNameWithoutExtension(yas))
         Using started = Start(Program, yas)
-            Assert.True(Until(Function() SameTree(expected, target), 60))
+            Dim extracted = Until(Function() SameTree(expected, target), 60)
             started.Kill()
+            Assert.True(extracted)
         End Using
         AssertSameTree(expected, target)
     End Sub
@@ -61,10 +62,12 @@ Public Class StartTests
         Run(Sub() EncryptTests.Encrypt(folder, ""))
         Directory.Delete(folder, True) ' decrypting would make this folder again
         Using started = Start(Program, folder & ".yaz")
-            Assert.True(Until(Function()
+            Dim ended = Until(Function()
                                   PressEnter()
                                   Return started.WaitForExit(500)
-                              End Function, 60), "the start did not end once its message was answered")
+                              End Function, 60)
+            If Not ended Then started.Kill()
+            Assert.True(ended, "the start did not end once its message was answered")
         End Using
         Assert.False(Directory.Exists(folder))
     End Sub
