@@ -27,9 +27,10 @@ Public Class ThjiamiA
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim lujinG As String = TextBox1.Text.Trim
         Dim yazwenjiaN As String
-        If File.Exists(lujinG) Then
+        Dim wenjianbL As Boolean = File.Exists(lujinG) '是文件，否则是文件夹
+        If wenjianbL Then
             yazwenjiaN = Path.GetDirectoryName(lujinG) & "\" & Path.GetFileNameWithoutExtension(lujinG) & ".yaz"
-        ElseIf lujinG <> "" And Directory.Exists(lujinG) Then
+        ElseIf Directory.Exists(lujinG) Then
             yazwenjiaN = lujinG.TrimEnd("\"c, "/"c) & ".yaz"
         Else
             MessageBox.Show(lujinG & "不存在！", "信息提示", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -41,7 +42,7 @@ Public Class ThjiamiA
             yazfilE = FreeFile()
             FileOpen(yazfilE, yazwenjiaN, OpenMode.Binary, OpenAccess.Write, OpenShare.Shared)
             jilushU = 1 '文件头最后写入第 1 条记录
-            If File.Exists(lujinG) Then
+            If wenjianbL Then
                 yaz_one(lujinG, "")
             Else
                 yazDirectory(New DirectoryInfo(lujinG), "")
