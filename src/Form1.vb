@@ -175,7 +175,7 @@ Friend Class Form1
 
                 If ahzidu >= 2 Then
                     Dim as2cha() As Byte
-                    ReDim as2cha(ahzidu - 1)
+                    ReDim as2cha(ahzidu)
                     FileGet(id, as2cha, -1)
                     as25alui = MyDestinationpath & "\tuhangyaswenjtmp.yas"
                     If File.Exists(as25alui) = True Then
@@ -190,7 +190,7 @@ Friend Class Form1
                 End If
 
                 '设置指针
-                teB = Seek(id)
+                teB = Seek(id) - 1
                 If teB >= as2dur Then
                     Exit Do
                 End If

@@ -27,6 +27,9 @@ Public Class CompressTests
     Public Sub Folder_compressed_by_arjForm1_extracts_to_the_same_tree()
         Run(Sub()
                 Dim folder = SampleFolder()
+                Dim big(8999999) As Byte '8 MiB and more: a member read one byte short gave a negative size
+                Call New Random(1).NextBytes(big)
+                File.WriteAllBytes(Path.Combine(folder, "sub", "big.bin"), big)
                 Dim expected = Tree(folder)
                 Dim yas = Compress(BRIMENEX.My.MyProject.Forms.arjForm1, folder)
                 Assert.True(File.Exists(yas))
