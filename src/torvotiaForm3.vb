@@ -9,7 +9,7 @@ Public Class torvotiaForm3
         usex.Filter = "EXE文件|*.exe"
 
         usex.ShowDialog()
-        If usex.CheckFileExists Then
+        If usex.CheckFileExists And System.IO.File.Exists(usex.FileName) Then
         ElseIf (Not (usex.CheckFileExists) Or (Not (System.IO.File.Exists(usex.FileName)))) Then
             Exit Sub
         End If

@@ -17,7 +17,7 @@ Public Class LicenceTests
     End Sub
 
     <Fact>
-    Public Sub Import_checks_the_size_then_refuses_a_file_that_is_no_key()
+    Public Sub Import_leaves_a_cancelled_dialog_then_checks_the_size_and_refuses_a_file_that_is_no_key()
         Dim folder = NewFolder()
         Dim otherSize = Path.Combine(folder, "other.exe")
         Dim noKey = Path.Combine(folder, "nokey.exe")
@@ -27,6 +27,9 @@ Public Class LicenceTests
         Run(Sub()
                 Dim import = New BRIMENEX.torvotiaForm3()
                 import.Show()
+                Answers.Enqueue(Nothing)
+                import.Button1.PerformClick()
+                Assert.True(import.Visible)
                 Answers.Enqueue(otherSize)
                 import.Button1.PerformClick()
                 Assert.Equal(0, BRIMENEX.cuolNY)

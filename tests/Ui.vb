@@ -7,7 +7,7 @@ Imports System.Threading
 ''' <summary>
 ''' Runs a test body on its own STA thread, so My.Forms gives it fresh default forms, and answers
 ''' every modal MessageBox, InputBox and file dialog from a timer on that thread, so no test waits
-''' on one: a message is recorded and closed, an InputBox or a file dialog takes the next answer.
+''' on one: a message is recorded and closed, an InputBox or a file dialog takes the next answer (Nothing cancels a file dialog).
 ''' </summary>
 Friend Module Ui
     Friend Messages As New List(Of String)
@@ -45,8 +45,13 @@ Friend Module Ui
                 Messages.Add(CStr(text.GetValue(dialog)))
                 dialog.DialogResult = DialogResult.OK
             ElseIf fileName IsNot Nothing Then
-                fileName.Text = Answers.Dequeue()
-                CType(dialog.AcceptButton, Button).PerformClick()
+                Dim answer = Answers.Dequeue()
+                If answer Is Nothing Then
+                    CType(dialog.CancelButton, Button).PerformClick()
+                Else
+                    fileName.Text = answer
+                    CType(dialog.AcceptButton, Button).PerformClick()
+                End If
             Else
                 dialog.Controls.OfType(Of TextBox)().Single().Text = Answers.Dequeue()
                 dialog.DialogResult = DialogResult.OK
