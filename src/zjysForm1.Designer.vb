@@ -15,8 +15,6 @@ Partial Class zjysForm1
         '
         'zjysForm1
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 14.0!)
-        Me.ClientSize = New System.Drawing.Size(855, 427)
         Me.Name = "zjysForm1"
         Me.Text = "自解压缩"
         Me.ResumeLayout(False)

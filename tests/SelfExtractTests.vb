@@ -25,6 +25,21 @@ Public Class SelfExtractTests
     End Sub
 
     <Fact>
+    Public Sub Package_window_shows_arjForm1_layout_with_its_buttons_inside()
+        Run(Sub()
+                Dim compress = BRIMENEX.My.MyProject.Forms.arjForm1
+                Dim package = BRIMENEX.My.MyProject.Forms.zjysForm1
+                compress.Show()
+                package.Show()
+                Assert.Equal(compress.ClientSize, package.ClientSize)
+                For Each button In {"Button9", "Button2"}
+                    Assert.Equal(compress.Controls(button).Bounds, package.Controls(button).Bounds)
+                    Assert.True(package.ClientRectangle.Contains(package.Controls(button).Bounds), button)
+                Next
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Program_with_nothing_appended_is_no_package()
         Assert.Equal("", BRIMENEX.zjysForm1.zjysbaoqU(StartTests.Program))
         Assert.False(File.Exists(Path.ChangeExtension(StartTests.Program, ".yas")))
