@@ -257,6 +257,10 @@ jmgdx:
         Next
 
     End Sub
+    '字符串补空格到 n 个字符，Unicode 字节
+    Friend Function tianchonG(ByVal zifU As String, ByVal n As Integer) As Byte()
+        Return Encoding.Unicode.GetBytes(zifU.PadRight(n).Substring(0, n))
+    End Function
     ''' <summary>
     ''' 将传入比特数组倒序后写入目标数组
     ''' </summary>

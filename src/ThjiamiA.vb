@@ -122,9 +122,4 @@ Public Class ThjiamiA
         jilushU = jilushU + 1
         FilePut(yazfilE, jilU, CLng(jilushU - 1) * 1034 + 1)
     End Sub
-
-    '字符串补空格到 n 个字符，Unicode 字节
-    Private Function tianchonG(ByVal zifU As String, ByVal n As Integer) As Byte()
-        Return Encoding.Unicode.GetBytes(zifU.PadRight(n).Substring(0, n))
-    End Function
 End Class

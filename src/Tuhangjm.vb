@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Text
 
 Public Class Tuhangjm
     '带密钥加密：文件改写为 YESSW（4 字节）+ 32 字节密码块 + 文件内容，密码块与内容都用密钥文件（数字密钥卡）的 A、B、C 加密
@@ -91,7 +90,7 @@ Public Class Tuhangjm
     End Function
 
     Private Function mimakuaI() As Byte() '密码补空格到 16 个字符，Unicode 32 字节
-        Return Encoding.Unicode.GetBytes(TextBox3.Text.PadRight(16).Substring(0, 16))
+        Return tianchonG(TextBox3.Text, 16)
     End Function
 
     Private Sub miyaoduQ() '读数字密钥卡：A、B、C 各 64 字节
