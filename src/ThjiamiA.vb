@@ -29,7 +29,7 @@ Public Class ThjiamiA
         Dim yazwenjiaN As String
         Dim wenjianbL As Boolean = File.Exists(lujinG) '是文件，否则是文件夹
         If wenjianbL Then
-            yazwenjiaN = Path.GetDirectoryName(lujinG) & "\" & Path.GetFileNameWithoutExtension(lujinG) & ".yaz"
+            yazwenjiaN = Path.ChangeExtension(lujinG, ".yaz")
         ElseIf Directory.Exists(lujinG) Then
             yazwenjiaN = lujinG.TrimEnd("\"c, "/"c) & ".yaz"
         Else

@@ -35,7 +35,7 @@ Partial Friend Class zjysForm1 '自解压缩：按 arjForm1 压缩，再与本�
         End If
         FileClose(id)
         If yasbytE Is Nothing Then Return ""
-        Dim yaswenjiaN As String = Path.GetDirectoryName(exewenjiaN) & "\" & Path.GetFileNameWithoutExtension(exewenjiaN) & ".yas"
+        Dim yaswenjiaN As String = Path.ChangeExtension(exewenjiaN, ".yas")
         File.WriteAllBytes(yaswenjiaN, yasbytE)
         Return yaswenjiaN
     End Function
