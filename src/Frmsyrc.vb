@@ -21,8 +21,9 @@ Friend Class Frmsyrc
     '窗口是自定义样式的，定时没有按钮，当然也没有了控制菜单，（用鼠标右键在任务栏上所得到的那个菜单） 所以，移动窗体不能采用标题栏拖动的方法。获得的方法是通过直接获取鼠标位置，
     Private lastY, lastX As Single
     ''' <summary>
-    ''' The form moves by the pointer's offset from the previous event. The last position is saved
-    ''' on every move, even with no button held, so a drag starts from the latest hover point.
+    ''' The form moves by the pointer's offset from the point where the drag started. That point is
+    ''' saved only while no button is held: the form moves with the pointer, so the pointer stays on
+    ''' it in the form's own coordinates.
     ''' </summary>
     Private Sub Frmsyrc_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
         Dim x, y As Single
@@ -32,9 +33,10 @@ Friend Class Frmsyrc
             Case Windows.Forms.MouseButtons.Left
                 Me.Left = Me.Left + x
                 Me.Top = Me.Top + y
+            Case Else
+                lastX = e.X
+                lastY = e.Y
         End Select
-        lastX = e.X
-        lastY = e.Y
     End Sub
 #Region "颜色有明暗变化"
     ''' <summary>

@@ -45,6 +45,20 @@ Public Class LicenceTests
     End Sub
 
     <Fact>
+    Public Sub Round_purchase_window_follows_the_pointer_when_dragged()
+        Run(Sub()
+                Dim round = New BRIMENEX.Frmsyrc()
+                round.Show()
+                Dim left = round.Left
+                For Each move In {({MouseButtons.None, 10}), ({MouseButtons.Left, 15}), ({MouseButtons.Left, 15})}
+                    ' hover at 10, then the pointer moves 5 at a time: the window follows it, so it is at 15 in it again
+                    CallPrivate(round, "OnMouseMove", New MouseEventArgs(move(0), 0, move(1), 10, 0))
+                Next
+                Assert.Equal(left + 10, round.Left)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Purchase_screen_shows_the_machine_code()
         Run(Sub()
                 BRIMENEX.JiQiMa = "T35BCDEFGY5678"
