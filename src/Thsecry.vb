@@ -254,9 +254,9 @@ Public Class Thsecry
         End Try
     End Sub
     Friend Sub secryDirectory(ByVal MySource As DirectoryInfo)
-        ' Any error resumes at the next statement, so one unreadable folder does not stop the walk
-        ' through its siblings. Files are handled before subfolders.
-        On Error Resume Next
+        ' An error shows its message and ends the walk of this folder only, so one unreadable folder
+        ' does not stop the walk through its siblings. Files are handled before subfolders.
+        On Error GoTo secrycuowU
         Dim arrFolders, arrFiles As FileSystemInfo()
         arrFiles = MySource.GetFiles()
 
@@ -271,9 +271,12 @@ Public Class Thsecry
             secryDirectory(ChildFolder)
 
         Next
+        Exit Sub
+secrycuowU:
+        MessageBox.Show(Err.Description, "信息提示", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
     Friend Sub unsecryDirectory(ByVal MySource As DirectoryInfo)
-        On Error Resume Next
+        On Error GoTo unsecrycuowU
         Dim arrFolders, arrFiles As FileSystemInfo()
         arrFiles = MySource.GetFiles()
 
@@ -289,7 +292,9 @@ Public Class Thsecry
             ' This lets the window repaint between subfolders during a long decryption.
             Application.DoEvents()
         Next
-
+        Exit Sub
+unsecrycuowU:
+        MessageBox.Show(Err.Description, "信息提示", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
     Private Sub unThsecry_lot(ByVal lujingd As String)
         Try

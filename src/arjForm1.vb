@@ -203,8 +203,10 @@ Partial Friend Class arjForm1 '子窗体
         Else
             saveyasfilE = yaspatH + "\lsyaswenjm.yas"
         End If
+        If File.Exists(saveyasfilE) Then File.Delete(saveyasfilE) '重新写入，不接在旧文件之后
+        fileID = 0
 
-        Dim strArr() As String = yaspatH.Split(Path.DirectorySeparatorChar)
+        Dim strArr() As String = yaspatH.TrimEnd(Path.DirectorySeparatorChar).Split(Path.DirectorySeparatorChar) '驱动器根目录以分隔符结尾
         soujishU = strArr.Length
         ReDim xxxxx(0)
         ReDim yasfilE(0)
@@ -257,7 +259,7 @@ Partial Friend Class arjForm1 '子窗体
 
     '压缩大型文件
     Friend Sub yasDirectory(ByVal MySource As System.IO.DirectoryInfo)
-        On Error Resume Next
+        On Error GoTo yascuowU
         ' --->>> 设置文件夹所在路径 
         Dim MyXiaggg As Integer
         Dim myyastmpfle As String = yaspatH + "\tuhangyaswenjtmp.yas"
@@ -283,6 +285,10 @@ Partial Friend Class arjForm1 '子窗体
             Dim subSourceDirectory As System.IO.DirectoryInfo = subSourceDirectory_loopVariable
             Call yasDirectory(subSourceDirectory)
         Next
+        Exit Sub
+yascuowU:
+        System.Windows.Forms.MessageBox.Show(Err.Description, "信息提示", System.Windows.Forms.MessageBoxButtons.OK, _
+         System.Windows.Forms.MessageBoxIcon.Information)
     End Sub
 
 
@@ -364,7 +370,8 @@ Partial Friend Class arjForm1 '子窗体
             My.Application.DoEvents()
             IO.File.Delete(MySourceFile)
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message, "信息提示", System.Windows.Forms.MessageBoxButtons.OK, _
+              System.Windows.Forms.MessageBoxIcon.Information)
         End Try
     End Sub
 

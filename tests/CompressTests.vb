@@ -60,6 +60,35 @@ Public Class CompressTests
     End Sub
 
     <Fact>
+    Public Sub Folder_in_a_drive_root_keeps_its_name_in_the_archive()
+        Dim folder = SampleFolder()
+        Dim expected = Tree(folder)
+        Run(Sub()
+                ' a drive from the drive list ends in the separator, as C:\ does
+                Dim yas = Compress(BRIMENEX.My.MyProject.Forms.arjForm1, folder & Path.DirectorySeparatorChar)
+                Directory.CreateDirectory(folder & "_out")
+                CallPrivate(New BRIMENEX.Form1(), "unyas_lot", yas, folder & "_out")
+            End Sub)
+        AssertSameTree(expected, folder & "_out")
+    End Sub
+
+    <Fact>
+    Public Sub Compressing_again_writes_the_archive_anew_and_reports_a_folder_gone_since_listing()
+        Dim folder = SampleFolder()
+        Run(Sub()
+                Dim form = BRIMENEX.My.MyProject.Forms.arjForm1
+                Dim yas = Compress(form, folder)
+                Directory.Delete(Path.Combine(folder, "sub"), True)
+                form.Button9.PerformClick()
+                Assert.Equal(3, Messages.Count)
+                Assert.Contains("sub", Messages(1))
+                Directory.CreateDirectory(folder & "_out")
+                CallPrivate(New BRIMENEX.Form1(), "unyas_lot", yas, folder & "_out")
+            End Sub)
+        Assert.Equal({Path.DirectorySeparatorChar & "a.txt"}, Tree(folder & "_out").Keys)
+    End Sub
+
+    <Fact>
     Public Sub File_of_another_format_is_refused()
         Dim folder = NewFolder()
         Dim other = Path.Combine(folder, "other.yas")
