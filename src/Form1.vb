@@ -82,6 +82,7 @@ Friend Class Form1
             Me.Cursor = System.Windows.Forms.Cursors.Arrow
         Catch ex As Exception
             Me.Cursor = System.Windows.Forms.Cursors.Arrow
+            MessageBox.Show(ex.Message, "信息提示", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -203,6 +204,8 @@ Friend Class Form1
             MessageBox.Show("解压缩文件顺利完成！", "信息提示", MessageBoxButtons.OK, MessageBoxIcon.Information)
             ProgressBar1.Visible = False
         Catch ex As Exception
+            FileClose(id)
+            ProgressBar1.Visible = False
             MessageBox.Show("解压缩文件时出一个错误！", "信息提示", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         Finally
@@ -305,6 +308,7 @@ Friend Class Form1
         Catch ex As Exception
             ProgressBar1.Visible = False
             Me.Cursor = System.Windows.Forms.Cursors.Arrow
+            MessageBox.Show(ex.Message, "信息提示", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
 
     End Sub

@@ -28,7 +28,7 @@ Partial Friend Class arjForm1 '子窗体
         myfiledlg.FilterIndex = 1
         myfiledlg.AddExtension = True
         myfiledlg.ShowDialog()
-        If myfiledlg.CheckFileExists Then
+        If myfiledlg.CheckFileExists And File.Exists(myfiledlg.FileName) Then
             'ok
         Else
             If myfiledlg.CheckFileExists = False Or File.Exists(myfiledlg.FileName) = False Then
