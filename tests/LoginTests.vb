@@ -69,6 +69,9 @@ Public Class LoginTests
                 BRIMENEX.DenglumimA = BRIMENEX.mimasavE("")
                 Dim thsecry = New BRIMENEX.Thsecry()
                 thsecry.Show()
+                Assert.Equal(ChrW(0), thsecry.TextBox2.PasswordChar)
+                CallPrivate(thsecry, "TextBox2_Click", thsecry.TextBox2, EventArgs.Empty)
+                Assert.Equal("", thsecry.TextBox2.Text)
                 For Each entry In {({"666666", "abc", "abd"}), ({"wrong", "abc", "abc"}), ({"666666", "abc", "abc"})}
                     thsecry.CheckBox1.Checked = True
                     thsecry.TextBox2.Text = entry(0)
