@@ -22,8 +22,8 @@ Friend Class Frmsyrc
     Private lastY, lastX As Single
     ''' <summary>
     ''' The form moves by the pointer's offset from the point where the drag started. That point is
-    ''' saved only while no button is held: the form moves with the pointer, so the pointer stays on
-    ''' it in the form's own coordinates.
+    ''' saved only while no button is held: as the form follows the pointer, the pointer stays at
+    ''' that point in the form.
     ''' </summary>
     Private Sub Frmsyrc_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
         Dim x, y As Single
