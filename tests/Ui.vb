@@ -31,6 +31,7 @@ Friend Module Ui
                 timer.Stop()
             End Sub)
         thread.SetApartmentState(ApartmentState.STA)
+        thread.IsBackground = True ' a thread left hanging after a timed-out test does not keep the runner alive
         thread.Start()
         Assert.True(thread.Join(120000), "UI thread timed out")
         If failure IsNot Nothing Then failure.Throw()
