@@ -23,9 +23,11 @@ Module Module1
         '打开或创建子项目
         delkyB = Appbitkey.OpenSubKey("MyRegThyas300", True)
         If delkyB Is Nothing Then
-            Appbitkey.CreateSubKey("MyRegThyas300")
+            Appbitkey.CreateSubKey("MyRegThyas300").Close()
             delkyB = Appbitkey.OpenSubKey("MyRegThyas300", True)
             delkyB.SetValue("Thyas300open", savevalue, RegistryValueKind.String)
+            delkyB.Close()
+            Appbitkey.Close()
             Return savevalue
 
         Else
@@ -44,6 +46,9 @@ Module Module1
             Catch ex As Exception
                 delkyB.SetValue("Thyas300open", savevalue, RegistryValueKind.String)
                 MessageBox.Show("您尚未创建数据！", "信息提示", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Finally
+                delkyB.Close()
+                Appbitkey.Close()
             End Try
         End If
         Return lujingmC
@@ -57,10 +62,12 @@ Module Module1
         '打开或创建子项目
         delkyB = Appbitkey.OpenSubKey("MyRegThyas300", True)
         If delkyB Is Nothing Then
-            Appbitkey.CreateSubKey("MyRegThyas300")
+            Appbitkey.CreateSubKey("MyRegThyas300").Close()
             delkyB = Appbitkey.OpenSubKey("MyRegThyas300", True)
             If savevalue.Trim = "" Then savevalue = "666666"
             delkyB.SetValue("Thyas300mima", savevalue, RegistryValueKind.String)
+            delkyB.Close()
+            Appbitkey.Close()
             Return savevalue
 
         Else
@@ -80,6 +87,9 @@ Module Module1
                 End If
             Catch ex As Exception
                 MessageBox.Show("您尚未创建密码数据！", "信息提示", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Finally
+                delkyB.Close()
+                Appbitkey.Close()
             End Try
 
         End If

@@ -443,9 +443,11 @@ L0:
         key2subZ = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software", True)
         key1subZ = key2subZ.OpenSubKey("MyRegZenlarixGISz", True)
         If key1subZ Is Nothing Then
-            key2subZ.CreateSubKey("MyRegZenlarixGISz")
+            key2subZ.CreateSubKey("MyRegZenlarixGISz").Close()
             key1subZ = key2subZ.OpenSubKey("MyRegZenlarixGISz", True)
             key1subZ.SetValue("Tuhangthsjkmc", sjkmc, Microsoft.Win32.RegistryValueKind.String)
+            key1subZ.Close()
+            key2subZ.Close()
             Return sjkmc
         End If
         Try
@@ -466,6 +468,9 @@ L0:
             key1subZ.SetValue("Tuhangthsjkmc", sjkmc)
             MessageBox.Show("您尚未创建快捷数据库！", "信息提示", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Return ""
+        Finally
+            key1subZ.Close()
+            key2subZ.Close()
         End Try
 
     End Function
