@@ -247,6 +247,7 @@ Friend Class Form1
             mfsr.Flush()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "信息提示", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Throw
         Finally
             If Not mfsl Is Nothing Then
                 mfsl.Close()
