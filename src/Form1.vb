@@ -90,22 +90,20 @@ Friend Class Form1
     Private Sub unyas_lot(ByVal MySourceFile As String, ByVal MyDestinationpath As String)
         If Not File.Exists(MySourceFile) Then Exit Sub
         Dim tmwmj As String, ahzidu As Integer
-        Dim ayasT As yastou = Nothing
-        Dim myfso As FileStream = Nothing
-        Dim as2dur As Integer
+        Dim ayasT As Yastou = Nothing
+        Dim wenjianchangdu As Integer
         Dim id As Short
-        Dim as5alu As String
+        Dim jieyawenjian As String
         Dim teB As Integer
-        Dim as25alui As String
+        Dim myyastmpfle As String
         Try
             id = FreeFile()
             ahzidu = 1 '做为文件指针
             FileOpen(id, MySourceFile, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
             '文件长度
-            as2dur = LOF(id)
+            wenjianchangdu = LOF(id)
             FileGet(id, ayasT) '解析文件头
-            as25alui = ayasT.Strlujing.Trim
-            If as25alui <> "Zenlarix2011" Then
+            If ayasT.Strlujing.Trim <> "Zenlarix2011" Then
                 '旧的处理
                 FileClose(id)
                 MessageBox.Show("解压缩旧文件不支持！", "信息提示", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -151,7 +149,7 @@ Friend Class Form1
                 My.Application.DoEvents()
                 '文件路径处理
                 If yasfjpatH = "" Then
-                    as5alu = MyDestinationpath & "\" & yasfjnamE
+                    jieyawenjian = MyDestinationpath & "\" & yasfjnamE
                 Else
                     yasfjpatH = MyDestinationpath & yasfjpatH
                     If Not IsUnderFolder(MyDestinationpath, yasfjpatH) Then
@@ -164,9 +162,9 @@ Friend Class Form1
                     If Not Directory.Exists(yasfjpatH) Then
                         Directory.CreateDirectory(yasfjpatH)
                     End If
-                    as5alu = yasfjpatH & yasfjnamE
+                    jieyawenjian = yasfjpatH & yasfjnamE
                 End If
-                If Not IsUnderFolder(MyDestinationpath, as5alu) Then
+                If Not IsUnderFolder(MyDestinationpath, jieyawenjian) Then
                     FileClose(id)
                     MessageBox.Show("解压文件有误，停止解压!", "信息提示", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     ProgressBar1.Visible = False
@@ -175,31 +173,31 @@ Friend Class Form1
                 '解压缩文件
 
                 If ahzidu >= 2 Then
-                    Dim as2cha() As Byte
-                    ReDim as2cha(ahzidu)
-                    FileGet(id, as2cha, -1)
-                    as25alui = MyDestinationpath & "\tuhangyaswenjtmp.yas"
-                    If File.Exists(as25alui) = True Then
-                        File.Delete(as25alui)
+                    Dim databuffer() As Byte
+                    ReDim databuffer(ahzidu)
+                    FileGet(id, databuffer, -1)
+                    myyastmpfle = MyDestinationpath & "\tuhangyaswenjtmp.yas"
+                    If File.Exists(myyastmpfle) = True Then
+                        File.Delete(myyastmpfle)
                     End If
                     teB = FreeFile()
-                    FileOpen(teB, as25alui, OpenMode.Binary, OpenAccess.Write, OpenShare.Shared)
+                    FileOpen(teB, myyastmpfle, OpenMode.Binary, OpenAccess.Write, OpenShare.Shared)
                     Seek(teB, 1)
-                    FilePut(teB, as2cha)
+                    FilePut(teB, databuffer)
                     FileClose(teB)
-                    unyas_one(as25alui, as5alu)
+                    unyas_one(myyastmpfle, jieyawenjian)
                 End If
 
                 '设置指针
                 teB = Seek(id) - 1
-                If teB >= as2dur Then
+                If teB >= wenjianchangdu Then
                     Exit Do
                 End If
             Loop
             FileClose(id)
-            as25alui = MyDestinationpath & "\tuhangyaswenjtmp.yas"
-            If File.Exists(as25alui) = True Then
-                File.Delete(as25alui)
+            myyastmpfle = MyDestinationpath & "\tuhangyaswenjtmp.yas"
+            If File.Exists(myyastmpfle) = True Then
+                File.Delete(myyastmpfle)
             End If
             MessageBox.Show("解压缩文件顺利完成！", "信息提示", MessageBoxButtons.OK, MessageBoxIcon.Information)
             ProgressBar1.Visible = False
@@ -230,7 +228,7 @@ Friend Class Form1
             unmyzipe = New GZipStream(mfsl, CompressionMode.Decompress, True)
             Dim bb(4) As Byte
             Dim length As Integer
-            mfsl.Position = CInt(mfsl.Length - 4)
+            mfsl.Position = mfsl.Length - 4
             mfsl.Read(bb, 0, 4)
             mfsl.Position = 0
             Dim l As Integer = BitConverter.ToInt32(bb, 0)
@@ -318,25 +316,23 @@ Friend Class Form1
         Dim mwjmTtmP() As Byte, mwjmpTtmP() As Byte
         Dim mwjid As Integer, mwjbsbie As Integer
         Dim mwjtrzidu As Integer
-        Dim mstmmM As String, mtrm As String, alua As String, tmp As String
+        Dim mstmmM As String, mtrm As String, alua As String
         Dim bsbie As Integer, awjm As String
-        Dim mwjmtrzxu As Integer, as1msiz As Integer
+        Dim mwjmtrzxu As Integer, kuaichangdu As Integer
         Dim FOLDER As String
         Dim fjmc As String
-        Dim awjpath As String
         Dim amfsr As Integer
         Dim tmpmimaa As zj1024 = Nothing
         Dim tmpmimab As zj1024 = Nothing
         mstmmM = Space(32)
         mtrm = Space(32)
         Try
-            awjpath = MySourceFile '获取原密文文件地址
             mwjid = FreeFile() '获取打开文件的指针
             mwjtrzidu = 1
             ReDim tmpmimaa.Bte(1015)
             ReDim tmpmimab.Bte(1015)
             mwjbsbie = Len(tmpmimaa) '获取结构长度
-            FileOpen(mwjid, awjpath, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
+            FileOpen(mwjid, MySourceFile, OpenMode.Binary, OpenAccess.Read, OpenShare.Shared)
             Seek(mwjid, 1) '设置指针为第1字节
             FileGet(mwjid, tmpmimaa)
             If tmpmimaa.ID = 0 And tmpmimaa.Sbie > 1 Then
@@ -345,8 +341,7 @@ Friend Class Form1
                     mwjmTtmP(bsbie) = tmpmimaa.Bte(bsbie)
                 Next bsbie
                 alua = System.Text.Encoding.Unicode.GetString(mwjmTtmP)
-                tmp = alua
-                If tmp <> "图杭加密" Then
+                If alua <> "图杭加密" Then
                     FileClose(mwjid)
                     Exit Sub
                 End If
@@ -355,8 +350,7 @@ Friend Class Form1
                     mwjmTtmP(bsbie) = tmpmimaa.Bte(bsbie + 8)
                 Next bsbie
                 alua = System.Text.Encoding.Unicode.GetString(mwjmTtmP)
-                tmp = alua
-                If tmp <> "杭州图杭科技研究所" Then
+                If alua <> "杭州图杭科技研究所" Then
                     FileClose(mwjid)
                     Exit Sub
                 End If
@@ -403,9 +397,9 @@ Friend Class Form1
                 bsbie = (mwjbsbie * 1034) - 1034
                 Seek(mwjid, bsbie + 1)
                 FileGet(mwjid, tmpmimab)
-                as1msiz = tmpmimab.Sbie
+                kuaichangdu = tmpmimab.Sbie
 
-                Select Case as1msiz
+                Select Case kuaichangdu
                     '用自己的密码来解密处理
                     Case 1015
                         jiemiEFG(bsbieG, tmpmimab.Bte, tmpmimab.Bte)
@@ -418,16 +412,14 @@ Friend Class Form1
                         For bsbie = 0 To 255
                             mwjmTtmP(bsbie) = tmpmimab.Bte(bsbie)
                         Next bsbie
-                        tmp = System.Text.Encoding.Unicode.GetString(mwjmTtmP)
-                        fjmc = tmp.Trim
+                        fjmc = System.Text.Encoding.Unicode.GetString(mwjmTtmP).Trim
                         ReDim mwjmTtmP(567)
                         For bsbie = 256 To 823
                             mwjmTtmP(bsbie - 256) = tmpmimab.Bte(bsbie)
                         Next bsbie
 
                         alua = System.Text.Encoding.Unicode.GetString(mwjmTtmP)
-                        tmp = alua
-                        awjm = tmp.Trim
+                        awjm = alua.Trim
                         If awjm = "" Then
                             FOLDER = MyDestinationpath & "\"
                         Else
@@ -472,8 +464,8 @@ Friend Class Form1
                         jiemiEFG(bsbieE, tmpmimab.Bte, tmpmimab.Bte)
                         jishuhh = jishuhh + 1
                         ReDim mwjmTtmP(tmpmimab.Sbie)
-                        For as1msiz = 0 To tmpmimab.Sbie
-                            mwjmTtmP(as1msiz) = tmpmimab.Bte(as1msiz)
+                        For kuaichangdu = 0 To tmpmimab.Sbie
+                            mwjmTtmP(kuaichangdu) = tmpmimab.Bte(kuaichangdu)
                         Next
                         FilePut(amfsr, mwjmTtmP)
                         FileClose(amfsr)
@@ -511,10 +503,7 @@ Friend Class Form1
     Friend Sub qdsdkaI()
         On Error GoTo lxxekkey
         If qidongwjM Is Nothing Or qidongwjM = "" Then Exit Sub
-        Dim tmwhazHT As String, ka As String
-        ka = IO.Path.GetExtension(qidongwjM)
-        tmwhazHT = ka
-        Select Case tmwhazHT
+        Select Case IO.Path.GetExtension(qidongwjM)
             Case ".yas"
                 '解压文件处理
                 Button9LClick(qidongwjM)
