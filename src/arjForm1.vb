@@ -15,7 +15,6 @@ Partial Friend Class arjForm1 '子窗体
     Private yasfilE() As String                 '所有文件在该文件夹的名称
     Private yaspatHi() As String                '所有文件夹在该文件夹的名称
 
-    Private myyastoU As Yastou
     Private myyasmima As Yastou
     Protected saveyasfilE As String             '要保存的大文件名及路径
 
@@ -76,39 +75,33 @@ Partial Friend Class arjForm1 '子窗体
 
     '选择到压缩列表里
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        For Each argIt1a As ListViewItem In ListView1.Items
-            ListView2.Items.Add(argIt1a.SubItems(0).Text).SubItems.Add(argIt1a.SubItems(1).Text)
+        For Each listItem As ListViewItem In ListView1.Items
+            ListView2.Items.Add(listItem.SubItems(0).Text).SubItems.Add(listItem.SubItems(1).Text)
         Next
         ListView1.Items.Clear()
     End Sub
 
     '全部移回备选列表
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
-        For Each argIt1a As ListViewItem In ListView2.Items
-            ListView1.Items.Add(argIt1a.SubItems(0).Text).SubItems.Add(argIt1a.SubItems(1).Text)
+        For Each listItem As ListViewItem In ListView2.Items
+            ListView1.Items.Add(listItem.SubItems(0).Text).SubItems.Add(listItem.SubItems(1).Text)
         Next
         ListView2.Items.Clear()
     End Sub
 
     '选择到压缩列表里
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Dim argId As Integer = 1
-
-        For Each argIt1a As ListViewItem In ListView1.SelectedItems
-            ListView2.Items.Add(argIt1a.SubItems(0).Text).SubItems.Add(argIt1a.SubItems(1).Text)
-            argId = argIt1a.Index
-            ListView1.Items(argId).Remove()
+        For Each listItem As ListViewItem In ListView1.SelectedItems
+            ListView2.Items.Add(listItem.SubItems(0).Text).SubItems.Add(listItem.SubItems(1).Text)
+            listItem.Remove()
         Next
     End Sub
 
     '选中的移回备选列表
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        Dim argId As Integer = 1
-
-        For Each argIt1a As ListViewItem In ListView2.SelectedItems
-            ListView1.Items.Add(argIt1a.SubItems(0).Text).SubItems.Add(argIt1a.SubItems(1).Text)
-            argId = argIt1a.Index
-            ListView2.Items(argId).Remove()
+        For Each listItem As ListViewItem In ListView2.SelectedItems
+            ListView1.Items.Add(listItem.SubItems(0).Text).SubItems.Add(listItem.SubItems(1).Text)
+            listItem.Remove()
         Next
     End Sub
 
@@ -193,7 +186,6 @@ Partial Friend Class arjForm1 '子窗体
         Dim filesC As Integer = 0       '文件个数
         Dim strjina As String = TextBox4.Text.Trim
         Dim myyastmpfle As String = yaspatH + "\tuhangyaswenjtmp.yas"
-        Dim xxxxx() As Object
         myyasmima.ID = 1
         myyasmima.Strchangdu = 118
         myyasmima.Strlujing = "tuhangyas20110118"
@@ -208,17 +200,16 @@ Partial Friend Class arjForm1 '子窗体
 
         Dim strArr() As String = yaspatH.TrimEnd(Path.DirectorySeparatorChar).Split(Path.DirectorySeparatorChar) '驱动器根目录以分隔符结尾
         soujishU = strArr.Length
-        ReDim xxxxx(0)
         ReDim yasfilE(0)
         ReDim yaspatHi(0)
 
-        For Each argIt1a As ListViewItem In ListView2.Items
-            If argIt1a.SubItems(1).Text = "文件夹" Then
-                yaspatHi(fileC) = argIt1a.SubItems(0).Text
+        For Each listItem As ListViewItem In ListView2.Items
+            If listItem.SubItems(1).Text = "文件夹" Then
+                yaspatHi(fileC) = listItem.SubItems(0).Text
                 fileC = fileC + 1
                 ReDim Preserve yaspatHi(fileC)
             Else
-                yasfilE(filesC) = argIt1a.SubItems(0).Text
+                yasfilE(filesC) = listItem.SubItems(0).Text
                 filesC = filesC + 1
                 ReDim Preserve yasfilE(filesC)
             End If
@@ -265,8 +256,7 @@ Partial Friend Class arjForm1 '子窗体
         Dim myyastmpfle As String = yaspatH + "\tuhangyaswenjtmp.yas"
 
         Dim yasfileinfosource() As System.IO.FileInfo = MySource.GetFiles()
-        For Each fileinfosource_loopVariable As System.IO.FileInfo In yasfileinfosource
-            Dim fileinfosource As System.IO.FileInfo = fileinfosource_loopVariable
+        For Each fileinfosource As System.IO.FileInfo In yasfileinfosource
             '设置相对路径及文件名
             Dim strArr() As String = fileinfosource.FullName.Split(Path.DirectorySeparatorChar)
             Dim xiaogeshu As Integer = strArr.Length        '数组中的字符串个数
@@ -280,9 +270,8 @@ Partial Friend Class arjForm1 '子窗体
             Call yas_combine(myyastmpfle, saveyasfilE)
         Next
 
-        Dim _sourceSubdirectories As System.IO.DirectoryInfo() = MySource.GetDirectories()
-        For Each subSourceDirectory_loopVariable As System.IO.DirectoryInfo In _sourceSubdirectories
-            Dim subSourceDirectory As System.IO.DirectoryInfo = subSourceDirectory_loopVariable
+        Dim sourceSubdirectories As System.IO.DirectoryInfo() = MySource.GetDirectories()
+        For Each subSourceDirectory As System.IO.DirectoryInfo In sourceSubdirectories
             Call yasDirectory(subSourceDirectory)
         Next
         Exit Sub
@@ -396,7 +385,7 @@ yascuowU:
 
         Try
             sourceStream = New System.IO.FileStream(MySourceFile, System.IO.FileMode.Open, System.IO.FileAccess.Read, System.IO.FileShare.Read)
-            iChangbu = CType(sourceStream.Length, Integer)
+            iChangbu = sourceStream.Length
             '定义读取的缓冲区
             If iChangbu < 1 Then iChangbu = 1
             Dim datachangbu(iChangbu - 1) As Byte
@@ -426,12 +415,11 @@ yascuowU:
 
     '选中某一文件后双击进入子文件夹
     Private Sub ListView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.DoubleClick
-        Dim argId As Integer = 1
         Dim yesifile As Boolean = False
 
-        For Each argIt1a As ListViewItem In ListView1.SelectedItems
-            If argIt1a.SubItems(1).Text = "文件夹" Then
-                MyPathName = yaspatH + "\" + argIt1a.SubItems(0).Text.Trim
+        For Each listItem As ListViewItem In ListView1.SelectedItems
+            If listItem.SubItems(1).Text = "文件夹" Then
+                MyPathName = yaspatH + "\" + listItem.SubItems(0).Text.Trim
                 yesifile = True
                 Exit For
             End If
@@ -475,8 +463,7 @@ yascuowU:
         ComboBox1.Items.Clear()
         Dim MyArr() As String = Environment.GetLogicalDrives()
         Dim strDrive As String
-        For Each argIt1a As String In MyArr
-            strDrive = argIt1a
+        For Each strDrive In MyArr
             ComboBox1.Items.Add(strDrive)
         Next
         '取得操作系统启动所在驱动器的根目录
