@@ -108,7 +108,6 @@ Public Class Thsecry
     End Sub
     Private Sub lujingAdd(ByVal lujinga As String)
         Dim n As Integer
-        Dim z As Integer
         n = ComboBox1.Items.Count
         Dim i As Integer = 0
         For i = 0 To n - 1
@@ -123,7 +122,6 @@ Public Class Thsecry
     Private Sub lujingsave()
         Dim a1 As String
         Dim n, i As Integer
-        Dim m As String
         Try
 
             n = ComboBox1.Items.Count
@@ -138,7 +136,7 @@ Public Class Thsecry
                 End If
 
             Next
-            m = lujingmC(a1)
+            lujingmC(a1)
         Catch ex As Exception
 
         End Try
@@ -166,7 +164,6 @@ Public Class Thsecry
                 Exit Sub
             End If
             Me.Cursor = Cursors.WaitCursor
-            Dim bk As Integer
             ' Decryption needs both flags; without them only the message is shown.
             If y权限bL And m权限bL Then
 
@@ -191,13 +188,11 @@ Public Class Thsecry
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        Dim mm1, mm2, mmold, mm0, mmtrue As String
-        Dim bNum As Long
+        Dim mm1, mm2, mmold As String
 
         mm1 = TextBox3.Text.Trim
         mm2 = TextBox4.Text.Trim
         mmold = TextBox2.Text.Trim
-        mm0 = DenglumimA
         ' Both new entries are trimmed, so leading and trailing spaces are ignored.
         If mm1 <> mm2 Then
             MsgBox("新密码不一样请重输!")
@@ -205,7 +200,7 @@ Public Class Thsecry
             Exit Sub
         End If
         If mmold = DenglumimA Then
-            mmtrue = mimasavE(mm1)
+            mimasavE(mm1)
             MsgBox("密码修改成功!")
         Else
             MsgBox("旧密码不正确,请重输!")
@@ -243,9 +238,8 @@ Public Class Thsecry
         Try
 
 
-            Dim MyDir As String = lujingd
             Dim MySource As DirectoryInfo
-            MySource = New DirectoryInfo(MyDir)  '取得文件夹对象
+            MySource = New DirectoryInfo(lujingd)  '取得文件夹对象
 
             secryDirectory(MySource)
 
@@ -298,9 +292,8 @@ unsecrycuowU:
     End Sub
     Private Sub unThsecry_lot(ByVal lujingd As String)
         Try
-            Dim MyDir As String = lujingd
             Dim MySource As DirectoryInfo
-            MySource = New DirectoryInfo(MyDir)  '取得文件夹对象
+            MySource = New DirectoryInfo(lujingd)  '取得文件夹对象
             unsecryDirectory(MySource)
 
         Catch ex As Exception
