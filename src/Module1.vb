@@ -1,5 +1,4 @@
 Imports Microsoft.Win32
-Imports System.Object
 
 Module Module1
     '主程序变量

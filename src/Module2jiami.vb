@@ -1,5 +1,3 @@
-Imports System.Object
-Imports System.Math
 Imports System.Text
 Imports System.Security.Cryptography
 Module Module2jiami
@@ -195,7 +193,6 @@ jmgdx:
 
     Private Sub strTolong(ByVal mystr As String)
         Dim i, ly As Integer
-        Dim lyc As Integer
         Dim yashuB() As Byte
         Dim yashu(50) As Integer
         Dim KEY As Integer = 876 + 1499 * Rnd()
@@ -244,7 +241,6 @@ jmgdx:
 
     Friend Sub strToByte(ByVal mystr As String, ByRef lsB32a As bstrMY)
         Dim i, ly As Integer
-        Dim lyc As Integer
         Dim yashuB() As Byte
         ReDim yashuB(0)
         mystr = mystr & "                                 "
